@@ -24,14 +24,12 @@ Public Class Form1
 
         'variables for clipboard functions
         Dim hMem As Integer
-        ' 8 is the Win32 CF_DIB format, the same format the DataFormats.Dib check below tests for.
+        ' 8 is the Win32 CF_DIB format, the format the IsClipboardFormatAvailable check below tests for.
         vbCFDIB = 8
 
         'Check if clipboard conteian a DIB image 
-        Dim iData As System.Windows.Forms.IDataObject
-        iData = Clipboard.GetDataObject()
         '   Is data available in a DIB?
-        If (iData.GetDataPresent(DataFormats.Dib)) Then
+        If (IsClipboardFormatAvailable(vbCFDIB)) Then
 
             'Open clipboard functions
 
@@ -46,7 +44,7 @@ Public Class Form1
             hMem = GetClipboardData(vbCFDIB)
 
             ' GetClipboardData returns 0 when the format cannot be retrieved, even though the
-            ' managed check passed.
+            ' IsClipboardFormatAvailable check passed.
             If (hMem <> 0) Then
 
                 ' The radio buttons all sit on the form, so exactly one is checked and exactly one

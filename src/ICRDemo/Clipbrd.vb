@@ -10,6 +10,8 @@ Public Class Clipbrd
     Declare Function CloseClipboard Lib "user32" () As Integer
     'Get the handle to the clipboard data in the given format
     Declare Function GetClipboardData Lib "user32" (ByVal wFormat As Integer) As Integer
+    'Tell whether the clipboard holds data in the given format
+    Declare Function IsClipboardFormatAvailable Lib "user32" (ByVal wFormat As Integer) As Integer
 
 End Class
 

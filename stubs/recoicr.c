@@ -87,7 +87,7 @@ static int recognize(int session, int dibIn, TessPageSegMode mode)
     const unsigned char *dib = GlobalLock(dibIn);
     size_t size = GlobalSize(dibIn);
     unsigned char *bmp;
-    uint32_t colors, offset;
+    uint32_t header, bits, colors, offset;
     TessBaseAPI *api;
     PIX *pix;
     char *text;
@@ -100,8 +100,12 @@ static int recognize(int session, int dibIn, TessPageSegMode mode)
     s->conf = 0;
     if (!s->has_recognizer || !dib || size < 40)
         return -1;
-    colors = le(dib + 32, 4) ? le(dib + 32, 4) : le(dib + 14, 2) <= 8 ? 1u << le(dib + 14, 2) : 0;
-    offset = 14 + le(dib, 4) + 4 * colors + (le(dib, 4) == 40 && le(dib + 16, 4) == 3 ? 12 : 0);
+    /* BITMAPINFOHEADER: biSize at 0, biBitCount at 14, biCompression at 16, biClrUsed at 32 */
+    header = le(dib, 4);
+    bits = le(dib + 14, 2);
+    colors = le(dib + 32, 4) ? le(dib + 32, 4) : bits <= 8 ? 1u << bits : 0;
+    /* BI_BITFIELDS after a 40-byte header: three colour masks follow it */
+    offset = 14 + header + 4 * colors + (header == 40 && le(dib + 16, 4) == 3 ? 12 : 0);
     bmp = malloc(14 + size);
     memcpy(bmp, "BM", 2);
     for (int i = 0; i < 4; i++) {

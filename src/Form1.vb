@@ -7,7 +7,8 @@ Imports System.Windows
 Public Class Form1
 
 
-    Private Property vbCFDIB As Integer
+    ' 8 is the Win32 CF_DIB format, the format the IsClipboardFormatAvailable check tests for.
+    Private Const vbCFDIB As Integer = 8
 
     Private Sub Button1_Click(ByVal sender As System.Object, _
  ByVal e As System.EventArgs) Handles Button1.Click
@@ -24,8 +25,6 @@ Public Class Form1
 
         'variables for clipboard functions
         Dim hMem As Integer
-        ' 8 is the Win32 CF_DIB format, the format the IsClipboardFormatAvailable check below tests for.
-        vbCFDIB = 8
 
         'Check if clipboard conteian a DIB image 
         '   Is data available in a DIB?
